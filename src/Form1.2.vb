@@ -20,17 +20,20 @@ Public Class Form1
             Dim found As Boolean = False
             ' ProcessName has no ".exe", so the typed name must not include it.
             For Each p As Process In Process.GetProcesses() ' Kill Process with name
-                If p.ProcessName = TextBox1.Text = True Then ' Process is name is what you type
-                    found = True
-                    Try
-                        p.Kill()
-                        ' When several processes share the name, the status shows only the last
-                        ' result.
-                        StatusOKToolStripMenuItem.Text = TextBox1.Text & " - Stopped!"
-                    Catch ex As Exception
-                        StatusOKToolStripMenuItem.Text = TextBox1.Text & " - no permission."
-                    End Try
-                End If
+                Try
+                    If p.ProcessName = TextBox1.Text = True Then ' Process is name is what you type
+                        found = True
+                        Try
+                            p.Kill()
+                            ' When several processes share the name, the status shows only the last
+                            ' result.
+                            StatusOKToolStripMenuItem.Text = TextBox1.Text & " - Stopped!"
+                        Catch ex As Exception
+                            StatusOKToolStripMenuItem.Text = TextBox1.Text & " - no permission."
+                        End Try
+                    End If
+                Catch ex As Exception
+                End Try
             Next
             If found = False Then
                 StatusOKToolStripMenuItem.Text = TextBox1.Text & " - not found."
@@ -42,16 +45,27 @@ Public Class Form1
         ' Seeding ListBox1 stops the first Timer2 tick from logging every running process as
         ' started.
         For Each p As Process In Process.GetProcesses() ' Update running process list
-            ListBox1.Items.Add(p.ProcessName)
-            TabPage1.Text = "Running: (" & ListBox1.Items.Count & ")" ' Amount of running procecces
+            Try
+                ListBox1.Items.Add(p.ProcessName)
+                TabPage1.Text = "Running: (" & ListBox1.Items.Count & ")" ' Amount of running procecces
+            Catch ex As Exception
+            End Try
         Next
         ' ListBox2 is seeded so the brute force check works before Timer2 first rebuilds it.
         For Each p As Process In Process.GetProcesses() ' Create list of current process run
-            ListBox2.Items.Add(p.ProcessName)
+            Try
+                ListBox2.Items.Add(p.ProcessName)
+            Catch ex As Exception
+            End Try
         Next
         Me.Text = "Talbetor - " & Me.ProductName & " v" & Me.ProductVersion
         Control.CheckForIllegalCrossThreadCalls = False
-        BackgroundWorker1.RunWorkerAsync()
+        ' Mono raises Load again when it recreates the window (Show in Taskbar, restoring a minimised
+        ' window); the worker is running by then, and an error here would close the form.
+        Try
+            BackgroundWorker1.RunWorkerAsync()
+        Catch ex As Exception
+        End Try
     End Sub
 
     Sub stopNow()
@@ -59,14 +73,17 @@ Public Class Form1
         If ListBox1.SelectedItem = "" = False Then 'Kill the selected item
             aStr = ListBox1.SelectedItem
             For Each p As Process In Process.GetProcesses()
-                If p.ProcessName = aStr Then
-                    Try
-                        p.Kill()
-                        StatusOKToolStripMenuItem.Text = aStr & " - Stopped!"
-                    Catch ex As Exception
-                        StatusOKToolStripMenuItem.Text = aStr & " - no permission."
-                    End Try
-                End If
+                Try
+                    If p.ProcessName = aStr Then
+                        Try
+                            p.Kill()
+                            StatusOKToolStripMenuItem.Text = aStr & " - Stopped!"
+                        Catch ex As Exception
+                            StatusOKToolStripMenuItem.Text = aStr & " - no permission."
+                        End Try
+                    End If
+                Catch ex As Exception
+                End Try
             Next
             ' Kill does not wait for the process to exit, so the refreshed list may still show it.
             update_Process_List1()
@@ -105,27 +122,30 @@ Public Class Form1
 
         ' The first kill attempt on a match ends the brute force, whether it succeeds or fails.
         For Each p As Process In Process.GetProcesses()
-            If p.ProcessName = aStr Then
-                Try
-                    p.Kill()
-                    p.Dispose()
-                    StatusOKToolStripMenuItem.Text = "BruteForce: Done!"
-                    StatusOKToolStripMenuItem.BackColor = Drawing.Color.PaleGreen
-                    Timer1.Enabled = False
-                    Button4.Text = "Close with BruteForce!"
-                    Button4.BackColor = Color.LightGray
-                    ' Resetting u means the next Button4 click starts a new run instead of
-                    ' stopping.
-                    u = 0
-                Catch ex As Exception
-                    StatusOKToolStripMenuItem.Text = "BruteForce: Ended (no permission)"
-                    StatusOKToolStripMenuItem.BackColor = Drawing.Color.Red
-                    Timer1.Enabled = False
-                    Button4.Text = "Close with BruteForce!"
-                    Button4.BackColor = Color.LightGray
-                    u = 0
-                End Try
-            End If
+            Try
+                If p.ProcessName = aStr Then
+                    Try
+                        p.Kill()
+                        p.Dispose()
+                        StatusOKToolStripMenuItem.Text = "BruteForce: Done!"
+                        StatusOKToolStripMenuItem.BackColor = Drawing.Color.PaleGreen
+                        Timer1.Enabled = False
+                        Button4.Text = "Close with BruteForce!"
+                        Button4.BackColor = Color.LightGray
+                        ' Resetting u means the next Button4 click starts a new run instead of
+                        ' stopping.
+                        u = 0
+                    Catch ex As Exception
+                        StatusOKToolStripMenuItem.Text = "BruteForce: Ended (no permission)"
+                        StatusOKToolStripMenuItem.BackColor = Drawing.Color.Red
+                        Timer1.Enabled = False
+                        Button4.Text = "Close with BruteForce!"
+                        Button4.BackColor = Color.LightGray
+                        u = 0
+                    End Try
+                End If
+            Catch ex As Exception
+            End Try
         Next
         ' ListBox2 is rebuilt only by Timer2, so this stop condition needs Timer2 running.
         If ListBox2.Items.Contains(aStr) = False Then
@@ -139,8 +159,11 @@ Public Class Form1
     Sub update_Process_List1()
         ListBox1.Items.Clear()
         For Each p As Process In Process.GetProcesses()
-            ListBox1.Items.Add(p.ProcessName)
-            TabPage1.Text = "Running: (" & ListBox1.Items.Count & ")"
+            Try
+                ListBox1.Items.Add(p.ProcessName)
+                TabPage1.Text = "Running: (" & ListBox1.Items.Count & ")"
+            Catch ex As Exception
+            End Try
         Next
     End Sub
 
@@ -183,17 +206,20 @@ Public Class Form1
         ' ListBox2 becomes the current snapshot and ListBox1 is the previous one. Names are
         ' compared, not IDs, so a second copy of a name already listed is never logged as started.
         For Each p As Process In Process.GetProcesses()
-            If ListBox1.Items.Contains(p.ProcessName) = False Then
-                ListBox3.Items.Add(p.ProcessName & " (" & TimeOfDay.ToString("hh\:mm\:ss") & ")")
-                ToolStripStatusLabel3.Text = "Started: " & p.ProcessName
-                TabPage2.Text = "Started: (" & ListBox3.Items.Count & ")"
-                Try
-                    ListBox3.SelectedIndex = ListBox3.Items.Count - 1
-                Catch ex As Exception
+            Try
+                If ListBox1.Items.Contains(p.ProcessName) = False Then
+                    ListBox3.Items.Add(p.ProcessName & " (" & TimeOfDay.ToString("hh\:mm\:ss") & ")")
+                    ToolStripStatusLabel3.Text = "Started: " & p.ProcessName
+                    TabPage2.Text = "Started: (" & ListBox3.Items.Count & ")"
+                    Try
+                        ListBox3.SelectedIndex = ListBox3.Items.Count - 1
+                    Catch ex As Exception
 
-                End Try
-            End If
-            ListBox2.Items.Add(p.ProcessName) ' Adds all the items to a List
+                    End Try
+                End If
+                ListBox2.Items.Add(p.ProcessName) ' Adds all the items to a List
+            Catch ex As Exception
+            End Try
         Next
 
         ' A name is logged as stopped only once no process of that name remains.
@@ -233,15 +259,16 @@ Public Class Form1
 
         ' Matching is by name against the whole list. A process gets one kill attempt per list
         ' entry, and failures are ignored, so it is tried again on the next tick.
+        ' A process that has ended meanwhile is passed over.
         For Each i As Process In Process.GetProcesses()
             For Each p In ListBox4.Items
-                If ListBox4.Items.Contains(i.ProcessName) = True Then ' Keep Closed!
-                    Try
+                Try
+                    If ListBox4.Items.Contains(i.ProcessName) = True Then ' Keep Closed!
                         i.Kill()
-                    Catch ex As Exception
+                    End If
+                Catch ex As Exception
 
-                    End Try
-                End If
+                End Try
             Next
         Next
     End Sub

@@ -11,21 +11,27 @@ Public Class Form1
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If Not TextBox1.Text = "" Then
+            Dim found As Boolean = False
             Dim tProcessName As System.Diagnostics.Process = Nothing
             For Each tProcessName In System.Diagnostics.Process.GetProcesses
                 ' ProcessName has no .exe extension, and matching is exact and case-sensitive.
                 ' Every process with that name is ended.
-                If tProcessName.ProcessName = TextBox1.Text Then
-                    Try
-                        tProcessName.Kill()
-                        StatusOKToolStripMenuItem.Text = TextBox1.Text & " - 停止!"
-                    Catch ex As Exception
-                        StatusOKToolStripMenuItem.Text = TextBox1.Text & " - 无权限."
-                    End Try
-                ElseIf tProcessName.ProcessName = TextBox1.Text = False Then
-                    StatusOKToolStripMenuItem.Text = TextBox1.Text & " - 未找到."
-                End If
+                Try
+                    If tProcessName.ProcessName = TextBox1.Text Then
+                        found = True
+                        Try
+                            tProcessName.Kill()
+                            StatusOKToolStripMenuItem.Text = TextBox1.Text & " - 停止!"
+                        Catch ex As Exception
+                            StatusOKToolStripMenuItem.Text = TextBox1.Text & " - 无权限."
+                        End Try
+                    End If
+                Catch ex As Exception
+                End Try
             Next tProcessName
+            If found = False Then
+                StatusOKToolStripMenuItem.Text = TextBox1.Text & " - 未找到."
+            End If
         End If
     End Sub
 
@@ -33,17 +39,28 @@ Public Class Form1
         ' ListBox1 is the baseline Timer2 compares against. If it were left empty, every running
         ' process would be logged as a start.
         For Each items In System.Diagnostics.Process.GetProcesses
-            ListBox1.Items.Add(items.ProcessName)
-            TabPage1.Text = "正在运行: (" & ListBox1.Items.Count & ")"
+            Try
+                ListBox1.Items.Add(items.ProcessName)
+                TabPage1.Text = "正在运行: (" & ListBox1.Items.Count & ")"
+            Catch ex As Exception
+            End Try
         Next
         For Each items2 In System.Diagnostics.Process.GetProcesses
-            ListBox2.Items.Add(items2.ProcessName)
+            Try
+                ListBox2.Items.Add(items2.ProcessName)
+            Catch ex As Exception
+            End Try
         Next
         Me.Text = "Talbetor - " & Me.ProductName & " v" & Me.ProductVersion
         ' Turns off the cross-thread check so BackgroundWorker1_DoWork and trace_CPU_Load can set
         ' Label5 from the worker thread. It has to be set before RunWorkerAsync below.
         Control.CheckForIllegalCrossThreadCalls = False
-        BackgroundWorker1.RunWorkerAsync()
+        ' Mono raises Load again when it recreates the window (Show in Taskbar, restoring a minimised
+        ' window); the worker is running by then, and an error here would close the form.
+        Try
+            BackgroundWorker1.RunWorkerAsync()
+        Catch ex As Exception
+        End Try
     End Sub
 
     Sub stopNow()
@@ -54,14 +71,17 @@ Public Class Form1
             aStr = ListBox1.SelectedItem
             Dim tProcessName As System.Diagnostics.Process = Nothing
             For Each tProcessName In System.Diagnostics.Process.GetProcesses
-                If tProcessName.ProcessName = aStr Then
-                    Try
-                        tProcessName.Kill()
-                        StatusOKToolStripMenuItem.Text = aStr & " - 停止!"
-                    Catch ex As Exception
-                        StatusOKToolStripMenuItem.Text = aStr & " - 无权限."
-                    End Try
-                End If
+                Try
+                    If tProcessName.ProcessName = aStr Then
+                        Try
+                            tProcessName.Kill()
+                            StatusOKToolStripMenuItem.Text = aStr & " - 停止!"
+                        Catch ex As Exception
+                            StatusOKToolStripMenuItem.Text = aStr & " - 无权限."
+                        End Try
+                    End If
+                Catch ex As Exception
+                End Try
             Next tProcessName
             update_Process_List1()
         End If
@@ -94,27 +114,30 @@ Public Class Form1
             '终止循环:
             Dim Process_P_input As System.Diagnostics.Process = Nothing
             For Each Process_P_input In System.Diagnostics.Process.GetProcesses
-                If Process_P_input.ProcessName = aStr Then
-                    Try
-                        Process_P_input.Kill()
-                        Process_P_input.Dispose()
-                        StatusOKToolStripMenuItem.Text = "强制: 完成!"
-                        StatusOKToolStripMenuItem.BackColor = Color.PaleGreen
-                        ' Disabling the timer does not end this loop, so other processes with the
-                        ' same name are still ended on this tick.
-                        Timer1.Enabled = False
-                        Button4.Text = "强制关闭!"
-                        Button4.BackColor = Color.LightGray
-                        u = 0
-                    Catch ex As Exception
-                        StatusOKToolStripMenuItem.Text = "强制: 结束 (无权限)"
-                        StatusOKToolStripMenuItem.BackColor = Color.Red
-                        Timer1.Enabled = False
-                        Button4.Text = "强制关闭!"
-                        Button4.BackColor = Color.LightGray
-                        u = 0
-                    End Try
-                End If
+                Try
+                    If Process_P_input.ProcessName = aStr Then
+                        Try
+                            Process_P_input.Kill()
+                            Process_P_input.Dispose()
+                            StatusOKToolStripMenuItem.Text = "强制: 完成!"
+                            StatusOKToolStripMenuItem.BackColor = Color.PaleGreen
+                            ' Disabling the timer does not end this loop, so other processes with the
+                            ' same name are still ended on this tick.
+                            Timer1.Enabled = False
+                            Button4.Text = "强制关闭!"
+                            Button4.BackColor = Color.LightGray
+                            u = 0
+                        Catch ex As Exception
+                            StatusOKToolStripMenuItem.Text = "强制: 结束 (无权限)"
+                            StatusOKToolStripMenuItem.BackColor = Color.Red
+                            Timer1.Enabled = False
+                            Button4.Text = "强制关闭!"
+                            Button4.BackColor = Color.LightGray
+                            u = 0
+                        End Try
+                    End If
+                Catch ex As Exception
+                End Try
             Next Process_P_input
 
             ' ListBox2 is the snapshot Timer2 keeps, so this check lags the real process list by
@@ -130,8 +153,11 @@ Public Class Form1
     Sub update_Process_List1() '更新
         ListBox1.Items.Clear()
         For Each process3 In System.Diagnostics.Process.GetProcesses
-            ListBox1.Items.Add(process3.ProcessName)
-            TabPage1.Text = "正在运行: (" & ListBox1.Items.Count & ")"
+            Try
+                ListBox1.Items.Add(process3.ProcessName)
+                TabPage1.Text = "正在运行: (" & ListBox1.Items.Count & ")"
+            Catch ex As Exception
+            End Try
         Next
     End Sub
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click 'BUTTON: 强制结束 所选项目 连续
@@ -163,22 +189,25 @@ Public Class Form1
         ListBox2.Items.Clear()
         Dim process_Timer2 As System.Diagnostics.Process = Nothing
         For Each process_Timer2 In Process.GetProcesses()
-            ' ListBox1 holds the previous snapshot and ListBox2 is rebuilt in this loop as the
-            ' current one. A name missing from ListBox1 is logged as a start, and the next loop
-            ' logs names missing from ListBox2 as stops. Matching is by name only, so another
-            ' instance of a name already listed is not logged.
-            If ListBox1.Items.Contains(process_Timer2.ProcessName) = False Then
-                ' TimeOfDay is formatted with hh, a 12-hour clock without AM or PM, so 14:05:09
-                ' shows as 02:05:09.
-                ListBox3.Items.Add(process_Timer2.ProcessName & " (" & TimeOfDay.ToString("hh\:mm\:ss") & ")")
-                ToolStripStatusLabel3.Text = "启动: " & process_Timer2.ProcessName
-                TabPage2.Text = "启动: (" & ListBox3.Items.Count & ")"
-                Try
-                    ListBox3.SelectedIndex = ListBox3.Items.Count - 1
-                Catch ex As Exception
-                End Try
-            End If
-            ListBox2.Items.Add(process_Timer2.ProcessName) '添加项到新列表
+            Try
+                ' ListBox1 holds the previous snapshot and ListBox2 is rebuilt in this loop as the
+                ' current one. A name missing from ListBox1 is logged as a start, and the next loop
+                ' logs names missing from ListBox2 as stops. Matching is by name only, so another
+                ' instance of a name already listed is not logged.
+                If ListBox1.Items.Contains(process_Timer2.ProcessName) = False Then
+                    ' TimeOfDay is formatted with hh, a 12-hour clock without AM or PM, so 14:05:09
+                    ' shows as 02:05:09.
+                    ListBox3.Items.Add(process_Timer2.ProcessName & " (" & TimeOfDay.ToString("hh\:mm\:ss") & ")")
+                    ToolStripStatusLabel3.Text = "启动: " & process_Timer2.ProcessName
+                    TabPage2.Text = "启动: (" & ListBox3.Items.Count & ")"
+                    Try
+                        ListBox3.SelectedIndex = ListBox3.Items.Count - 1
+                    Catch ex As Exception
+                    End Try
+                End If
+                ListBox2.Items.Add(process_Timer2.ProcessName) '添加项到新列表
+            Catch ex As Exception
+            End Try
         Next
         For Each Item In ListBox1.Items
             If ListBox2.Items.Contains(Item) = False Then
@@ -217,14 +246,14 @@ Public Class Form1
             For Each protect_Item_Timer2_protect In ListBox4.Items
                 ' Every tick ends each process whose name is on ListBox4, so a listed program is
                 ' stopped again as soon as it reappears. Names match exactly and case-sensitively.
-                ' Kill errors are ignored so one process that cannot be ended does not stop the
-                ' rest.
-                If ListBox4.Items.Contains(process_Timer2_protect.ProcessName) Then
-                    Try
+                ' Kill errors, and a process that has ended, are ignored so one process that cannot
+                ' be ended does not stop the rest.
+                Try
+                    If ListBox4.Items.Contains(process_Timer2_protect.ProcessName) Then
                         process_Timer2_protect.Kill()
-                    Catch ex As Exception
-                    End Try
-                End If
+                    End If
+                Catch ex As Exception
+                End Try
             Next
         Next
     End Sub
@@ -247,7 +276,9 @@ Public Class Form1
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
-        ListBox4.Items.Add(ListBox1.SelectedItem)
+        If ListBox1.SelectedItem IsNot Nothing Then
+            ListBox4.Items.Add(ListBox1.SelectedItem)
+        End If
         TabPage4.Text = "保持关闭: (" & ListBox4.Items.Count & ")"
     End Sub
 
