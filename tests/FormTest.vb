@@ -11,7 +11,7 @@ Imports System.Reflection
 Public MustInherit Class FormTest
     Implements IDisposable
 
-    Protected Shared ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "fe" & Process.GetCurrentProcess().Id)
+    Protected Shared ReadOnly folder As String = Path.Combine(Path.GetTempPath(), OwnName(""))
     Private ReadOnly started As New List(Of Process)
     Private shown As Form1
 
