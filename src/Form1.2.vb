@@ -152,6 +152,8 @@ Public Class Form1
             Timer1.Enabled = False
             update_Process_List1()
             Button4.BackColor = Color.LightGray
+            Button4.Text = "Close with BruteForce!"
+            u = 0
             StatusOKToolStripMenuItem.Text = "Stopped " & aStr
         End If
     End Sub

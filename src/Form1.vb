@@ -146,6 +146,8 @@ Public Class Form1
                 Timer1.Enabled = False
                 update_Process_List1()
                 Button4.BackColor = Color.LightGray
+                Button4.Text = "强制关闭!"
+                u = 0
                 StatusOKToolStripMenuItem.Text = "停止 " & aStr
             End If
         End If

@@ -130,6 +130,13 @@ Public Class Jobs
         target.Kill()
         Assert.True(Pump(Function() Not form.Timer1.Enabled))
         Assert.Equal(Texts.NameGone & name, form.StatusOKToolStripMenuItem.Text)
+        Assert.Equal(Texts.BruteForce, form.Button4.Text)
+
+        ' One further click on a running name starts a new run.
+        StartOwn(name)
+        SelectOwn(name)
+        form.Button4.PerformClick()
+        Assert.True(form.Timer1.Enabled)
     End Sub
 
     ' 8. Add the selected name to Keep Closed
