@@ -59,7 +59,6 @@ Public Class Form1
             End Try
         Next
         Me.Text = "Talbetor - " & Me.ProductName & " v" & Me.ProductVersion
-        Control.CheckForIllegalCrossThreadCalls = False
         ' Mono raises Load again when it recreates the window (Show in Taskbar, restoring a minimised
         ' window); the worker is running by then, and an error here would close the form.
         Try
@@ -204,12 +203,14 @@ Public Class Form1
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
         Dim time = Now()
         ListBox2.Items.Clear()
+        Dim listChanged As Boolean = False
 
         ' ListBox2 becomes the current snapshot and ListBox1 is the previous one. Names are
         ' compared, not IDs, so a second copy of a name already listed is never logged as started.
         For Each p As Process In Process.GetProcesses()
             Try
                 If ListBox1.Items.Contains(p.ProcessName) = False Then
+                    listChanged = True
                     ListBox3.Items.Add(p.ProcessName & " (" & TimeOfDay.ToString("hh\:mm\:ss") & ")")
                     ToolStripStatusLabel3.Text = "Started: " & p.ProcessName
                     TabPage2.Text = "Started: (" & ListBox3.Items.Count & ")"
@@ -228,6 +229,7 @@ Public Class Form1
         For Each item In ListBox1.Items
 
             If ListBox2.Items.Contains(item) = False Then
+                listChanged = True
                 ListBox5.Items.Add(item & " (" & TimeOfDay.ToString("hh\:mm\:ss") & ")")
                 ToolStripStatusLabel4.Text = "Stopped: " & item
                 TabPage3.Text = "Stopped: (" & ListBox5.Items.Count & ")"
@@ -240,11 +242,13 @@ Public Class Form1
         Next
 
         ' ListBox1 still holds the previous snapshot until here, so the started and stopped checks
-        ' above must run first. It is rebuilt only when the process count changes, and the current
-        ' selection is restored by name.
-        If ListBox2.Items.Count <> ListBox1.Items.Count Then 'Replaces listbox if something changes on the amount of processes
+        ' above must run first. It is rebuilt from ListBox2 when they logged a start or stop or the
+        ' process count changes, and the current selection is restored by name.
+        If listChanged Or ListBox2.Items.Count <> ListBox1.Items.Count Then 'Replaces listbox if something changes on the amount of processes
             Dim listSel As String = ListBox1.SelectedItem
-            update_Process_List1()
+            ListBox1.Items.Clear()
+            ListBox1.Items.AddRange(ListBox2.Items)
+            TabPage1.Text = "Running: (" & ListBox1.Items.Count & ")"
             Try
                 ListBox1.SelectedItem = listSel
             Catch ex As Exception
@@ -527,8 +531,11 @@ Public Class Form1
                         strReturn = CInt(objectMO.Properties.Item(moProperty.Name).Value)
                     End If
                 Next
+                objectMO.Dispose()
 
             Next
+            oMObjecct.Dispose()
+            oWMI.Dispose()
 
         Catch
 
@@ -542,8 +549,10 @@ Public Class Form1
         Threading.Thread.Sleep(400)
         ' LoadPercentage 0 to 100 maps to 0 to 50 pixels, which fits Panel2 at 52 wide. For
         ' example, 71% gives 35.5, which rounds to 36.
-        Label5.Width = vCPU_cur / 2
-        Label5.BackColor = Drawing.Color.Gainsboro
+        Label5.Invoke(Sub()
+                          Label5.Width = vCPU_cur / 2
+                          Label5.BackColor = Drawing.Color.Gainsboro
+                      End Sub)
     End Sub
 
 
@@ -551,7 +560,7 @@ Public Class Form1
         ' The loop runs until cancelled.
         Do Until BackgroundWorker1.CancellationPending
             vCPU_cur = CInt(getInfo("Win32_Processor", "LoadPercentage"))
-            Label5.Width = vCPU_cur / 2
+            Label5.Invoke(Sub() Label5.Width = vCPU_cur / 2)
             trace_CPU_Load()
         Loop
 

@@ -52,9 +52,6 @@ Public Class Form1
             End Try
         Next
         Me.Text = "Talbetor - " & Me.ProductName & " v" & Me.ProductVersion
-        ' Turns off the cross-thread check so BackgroundWorker1_DoWork and trace_CPU_Load can set
-        ' Label5 from the worker thread. It has to be set before RunWorkerAsync below.
-        Control.CheckForIllegalCrossThreadCalls = False
         ' Mono raises Load again when it recreates the window (Show in Taskbar, restoring a minimised
         ' window); the worker is running by then, and an error here would close the form.
         Try
@@ -189,6 +186,7 @@ Public Class Form1
 
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick  '刷新 保持关闭是通过这个定时器 (10ms)
         ListBox2.Items.Clear()
+        Dim listChanged As Boolean = False
         Dim process_Timer2 As System.Diagnostics.Process = Nothing
         For Each process_Timer2 In Process.GetProcesses()
             Try
@@ -197,6 +195,7 @@ Public Class Form1
                 ' logs names missing from ListBox2 as stops. Matching is by name only, so another
                 ' instance of a name already listed is not logged.
                 If ListBox1.Items.Contains(process_Timer2.ProcessName) = False Then
+                    listChanged = True
                     ' TimeOfDay is formatted with hh, a 12-hour clock without AM or PM, so 14:05:09
                     ' shows as 02:05:09.
                     ListBox3.Items.Add(process_Timer2.ProcessName & " (" & TimeOfDay.ToString("hh\:mm\:ss") & ")")
@@ -213,6 +212,7 @@ Public Class Form1
         Next
         For Each Item In ListBox1.Items
             If ListBox2.Items.Contains(Item) = False Then
+                listChanged = True
                 ListBox5.Items.Add(Item & " (" & TimeOfDay.ToString("hh\:mm\:ss") & ")")
                 ToolStripStatusLabel4.Text = "停止: " & Item
                 TabPage3.Text = "停止: (" & ListBox5.Items.Count & ")"
@@ -223,13 +223,15 @@ Public Class Form1
             End If
         Next
 
-        ' Only a change in count rebuilds ListBox1, and ListBox1 stays the baseline for the start
-        ' and stop checks above until it is rebuilt.
-        If ListBox2.Items.Count <> ListBox1.Items.Count Then '1数组的长度和2数组的长度是否相等
+        ' A logged start or stop, or a change in count, rebuilds ListBox1 from ListBox2, and ListBox1
+        ' stays the baseline for the start and stop checks above until it is rebuilt.
+        If listChanged Or ListBox2.Items.Count <> ListBox1.Items.Count Then '1数组的长度和2数组的长度是否相等
             ' Clear drops the selection, so it is saved by value here and put back after the
             ' rebuild.
             Dim todo_stringSave_Process_select As String = ListBox1.SelectedItem '储存选择
-            update_Process_List1() '更新
+            ListBox1.Items.Clear()
+            ListBox1.Items.AddRange(ListBox2.Items) '更新
+            TabPage1.Text = "正在运行: (" & ListBox1.Items.Count & ")"
             Try
                 ListBox1.SelectedItem = todo_stringSave_Process_select '恢复选择
             Catch ex As Exception
@@ -477,7 +479,10 @@ Public Class Form1
                         out_Str = mgmtMO.Properties(mgmtPD.Name).Value
                     End If
                 Next
+                mgmtMO.Dispose()
             Next
+            mgmtMC.Dispose()
+            mgmtC.Dispose()
         Catch
         End Try
         Return out_Str
@@ -487,8 +492,10 @@ Public Class Form1
         Thread.Sleep(400)
         ' The bar is half the load in pixels inside the 52-pixel Panel2. For example, 100% gives
         ' 50 and 37% gives CInt(18.5) = 18, since CInt rounds halves to even.
-        Label5.Width = CInt(vCPU_cur / 2)
-        Label5.BackColor = Color.Gainsboro
+        Label5.Invoke(Sub()
+                          Label5.Width = CInt(vCPU_cur / 2)
+                          Label5.BackColor = Color.Gainsboro
+                      End Sub)
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
@@ -496,7 +503,7 @@ Public Class Form1
             ' Each pass runs a WMI query and then sleeps 400 ms in trace_CPU_Load, so the bar
             ' updates somewhat less than 2.5 times a second.
             vCPU_cur = getInfo("Win32_Processor", "LoadPercentage")
-            Label5.Width = CInt(vCPU_cur / 2)
+            Label5.Invoke(Sub() Label5.Width = CInt(vCPU_cur / 2))
             trace_CPU_Load()
         End While
     End Sub

@@ -4,6 +4,7 @@
 
 ''' <summary>A WMI class by name; any class but Win32_Processor throws, as WMI does for a class it doesn't know.</summary>
 Public Class ManagementClass
+    Inherits ComponentModel.Component
     Private Shared lastTotal, lastIdle As Long
 
     Public Sub New(className As String)
@@ -38,6 +39,7 @@ Public Class ManagementClass
 End Class
 
 Public Class ManagementObject
+    Inherits ComponentModel.Component
     Public ReadOnly Property Properties As PropertyDataCollection
 
     Friend Sub New(ParamArray properties As PropertyData())
@@ -46,7 +48,7 @@ Public Class ManagementObject
 End Class
 
 Public Class ManagementObjectCollection
-    Implements IEnumerable
+    Implements IEnumerable, IDisposable
     Private ReadOnly objects As ManagementObject()
 
     Friend Sub New(ParamArray objects As ManagementObject())
@@ -56,6 +58,10 @@ Public Class ManagementObjectCollection
     Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
         Return objects.GetEnumerator()
     End Function
+
+    ''' <summary>Nothing is held here to release.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+    End Sub
 End Class
 
 Public Class PropertyDataCollection

@@ -205,6 +205,34 @@ Public Class Jobs
         Assert.Empty(form.ListBox5.Items)
         Assert.Equal(Texts.Started & "(0)", form.TabPage2.Text)
         Assert.Equal(Texts.Stopped & "(0)", form.TabPage3.Text)
+
+        ' One process starts and another stops between two ticks, so the count stays: each is logged once.
+        Dim gone = StartOwn(OwnName("v"))
+        Assert.True(Pump(Function() form.ListBox1.Items.Contains(OwnName("v"))))
+        form.Timer2.Enabled = False
+        Dim come = StartOwn(name)
+        gone.Kill()
+        Assert.True(gone.WaitForExit(5000))
+        form.Timer2.Enabled = True
+        Assert.True(PumpTicks(form.Timer2, 5))
+        Assert.Equal(1, form.ListBox3.Items.Cast(Of String).Count(Function(line) line.StartsWith(name & " (")))
+        Assert.Equal(1, form.ListBox5.Items.Cast(Of String).Count(Function(line) line.StartsWith(OwnName("v") & " (")))
+
+        ' A process that starts while a tick logs a stop, after the tick has read the list, is logged on the next tick.
+        Dim late = OwnName("l"), lateRun As Process = Nothing, startLate As EventHandler = Nothing
+        File.Copy("/bin/sleep", Path.Combine(folder, late))
+        startLate = Sub()
+                        RemoveHandler form.ListBox5.SelectedIndexChanged, startLate
+                        lateRun = Process.Start(New ProcessStartInfo(Path.Combine(folder, late), "60") With {.UseShellExecute = False})
+                        Threading.SpinWait.SpinUntil(Function() File.ReadAllText("/proc/" & lateRun.Id & "/comm").Trim() = late, 5000)
+                    End Sub
+        form.Timer2.Enabled = False
+        come.Kill()
+        Assert.True(come.WaitForExit(5000))
+        AddHandler form.ListBox5.SelectedIndexChanged, startLate
+        form.Timer2.Enabled = True
+        Assert.True(Pump(Function() Logged(late, form.ListBox3), 3))
+        lateRun.Kill()
     End Sub
 
     ' 12. Settings > BruteForce Speed; 13. Settings > Refresh Rate
@@ -284,8 +312,15 @@ Public Class Jobs
                                              End Sub)
         spinner.Start()
         form.Label5.Width = 0
-        Assert.True(Pump(Function() form.Label5.Width > 0, 3))
-        Assert.InRange(form.Label5.Width, 1, 50)
+        Control.CheckForIllegalCrossThreadCalls = True ' the worker sets the bar on the UI thread, or it throws
+        Try
+            Assert.True(Pump(Function() form.Label5.Width > 0, 3))
+            Assert.InRange(form.Label5.Width, 1, 50)
+            Pump(Function() False, 1)
+            Assert.True(form.BackgroundWorker1.IsBusy) ' and goes on
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
     End Sub
 
     ' 19. Stop picture
