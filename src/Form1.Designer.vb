@@ -751,7 +751,7 @@ Partial Class Form1
         Me.Panel2.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
-        Call ldr.a.load_resources(Me)
+        Call ResourceLoader.load_resources(Me)
     End Sub
 
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
