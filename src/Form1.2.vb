@@ -3,13 +3,13 @@ Imports System.Text ' Needed for CPU info
 
 Public Class Form1
 
-    Public u As Integer ' Counts the BruteForce 
+    Public forceToggle As Integer ' Counts the BruteForce 
     Public top_Bol As Boolean = True 'Keep always on top bool
 
     ''' <summary>
     ''' Also overwritten by stopNow, which changes the target of a running brute force.
     ''' </summary>
-    Public aStr As String ' Bruteforce target
+    Public forceTarget As String ' Bruteforce target
 
     Public str_Status As String = "Status: OK!"
     Public vCPU_cur As Integer = 0
@@ -70,15 +70,15 @@ Public Class Form1
     Sub stopNow()
         ' A missing selection also compares equal to "" here.
         If ListBox1.SelectedItem = "" = False Then 'Kill the selected item
-            aStr = ListBox1.SelectedItem
+            forceTarget = ListBox1.SelectedItem
             For Each p As Process In Process.GetProcesses()
                 Try
-                    If p.ProcessName = aStr Then
+                    If p.ProcessName = forceTarget Then
                         Try
                             p.Kill()
-                            StatusOKToolStripMenuItem.Text = aStr & " - Stopped!"
+                            StatusOKToolStripMenuItem.Text = forceTarget & " - Stopped!"
                         Catch ex As Exception
-                            StatusOKToolStripMenuItem.Text = aStr & " - no permission."
+                            StatusOKToolStripMenuItem.Text = forceTarget & " - no permission."
                         End Try
                     End If
                 Catch ex As Exception
@@ -93,10 +93,10 @@ Public Class Form1
         stopNow()
     End Sub
 
-    Dim a As Integer
+    Dim forceBlinkStep As Integer
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         ' Nothing to hunt, so the timer switches itself off.
-        If aStr = "" Then
+        If forceTarget = "" Then
             Timer1.Enabled = False
             Exit Sub
         End If
@@ -104,9 +104,9 @@ Public Class Form1
         StatusOKToolStripMenuItem.Text = "BruteForce: Active!"
         StatusOKToolStripMenuItem.BackColor = Drawing.Color.Orange
 
-        ' a alternates between 1 and 2 so Button4 blinks once per pair of ticks.
-        a += 1
-        Select Case a
+        ' forceBlinkStep alternates between 1 and 2 so Button4 blinks once per pair of ticks.
+        forceBlinkStep += 1
+        Select Case forceBlinkStep
 
             Case Is = 1
 
@@ -115,14 +115,14 @@ Public Class Form1
             Case Is = 2
 
                 Button4.BackColor = Color.LightGray
-                a = 0
+                forceBlinkStep = 0
 
         End Select
 
         ' The first kill attempt on a match ends the brute force, whether it succeeds or fails.
         For Each p As Process In Process.GetProcesses()
             Try
-                If p.ProcessName = aStr Then
+                If p.ProcessName = forceTarget Then
                     Try
                         p.Kill()
                         p.Dispose()
@@ -131,29 +131,29 @@ Public Class Form1
                         Timer1.Enabled = False
                         Button4.Text = "Close with BruteForce!"
                         Button4.BackColor = Color.LightGray
-                        ' Resetting u means the next Button4 click starts a new run instead of
-                        ' stopping.
-                        u = 0
+                        ' Resetting forceToggle means the next Button4 click starts a new run
+                        ' instead of stopping.
+                        forceToggle = 0
                     Catch ex As Exception
                         StatusOKToolStripMenuItem.Text = "BruteForce: Ended (no permission)"
                         StatusOKToolStripMenuItem.BackColor = Drawing.Color.Red
                         Timer1.Enabled = False
                         Button4.Text = "Close with BruteForce!"
                         Button4.BackColor = Color.LightGray
-                        u = 0
+                        forceToggle = 0
                     End Try
                 End If
             Catch ex As Exception
             End Try
         Next
         ' ListBox2 is rebuilt only by Timer2, so this stop condition needs Timer2 running.
-        If ListBox2.Items.Contains(aStr) = False Then
+        If ListBox2.Items.Contains(forceTarget) = False Then
             Timer1.Enabled = False
             update_Process_List1()
             Button4.BackColor = Color.LightGray
             Button4.Text = "Close with BruteForce!"
-            u = 0
-            StatusOKToolStripMenuItem.Text = "Stopped " & aStr
+            forceToggle = 0
+            StatusOKToolStripMenuItem.Text = "Stopped " & forceTarget
         End If
     End Sub
 
@@ -170,16 +170,16 @@ Public Class Form1
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
 
-        ' u counts clicks: 1 starts the brute force and 2 stops it, then it resets to 0.
-        u += 1
-        Select Case u
+        ' forceToggle counts clicks: 1 starts the brute force and 2 stops it, then it resets to 0.
+        forceToggle += 1
+        Select Case forceToggle
 
             Case Is = 1
 
                 ' A missing selection compares equal to "", so the counter resets and nothing
                 ' starts.
                 If ListBox1.SelectedItem = "" = True Then
-                    u = 0
+                    forceToggle = 0
                     Button4.Text = "Close with BruteForce!"
                     Button4.BackColor = Color.LightGray
                     Timer1.Enabled = False
@@ -187,7 +187,7 @@ Public Class Form1
                 End If
 
                 Button4.Text = "BruteForce (Running)"
-                aStr = ListBox1.SelectedItem
+                forceTarget = ListBox1.SelectedItem
                 Timer1.Enabled = True
 
             Case Is = 2
@@ -195,7 +195,7 @@ Public Class Form1
                 Button4.Text = "Close with BruteForce!"
                 Button4.BackColor = Color.LightGray
                 Timer1.Enabled = False
-                u = 0
+                forceToggle = 0
 
         End Select
     End Sub
@@ -358,13 +358,14 @@ Public Class Form1
         ULTRA1msToolStripMenuItem.Checked = False
     End Sub
 
-    Dim b As Integer
+    Dim topMostToggle As Integer
     ''' <summary>
-    ''' This starts checked, so b = 1 turns it off and b = 2 turns it back on and resets.
+    ''' This starts checked, so topMostToggle = 1 turns it off and topMostToggle = 2 turns it back
+    ''' on and resets.
     ''' </summary>
     Private Sub AlwaysOnTopToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlwaysOnTopToolStripMenuItem.Click
-        b += 1
-        Select Case b
+        topMostToggle += 1
+        Select Case topMostToggle
             Case Is = 1
                 AlwaysOnTopToolStripMenuItem.Checked = False
                 top_Bol = False
@@ -373,25 +374,26 @@ Public Class Form1
                 AlwaysOnTopToolStripMenuItem.Checked = True
                 top_Bol = True
                 Me.TopMost = True
-                b = 0
+                topMostToggle = 0
         End Select
     End Sub
 
 
-    Dim c As Integer
+    Dim taskbarToggle As Integer
     ''' <summary>
-    ''' This starts checked, so c = 1 hides the taskbar button and c = 2 shows it and resets.
+    ''' This starts checked, so taskbarToggle = 1 hides the taskbar button and taskbarToggle = 2
+    ''' shows it and resets.
     ''' </summary>
     Private Sub ShowInTaskbarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ShowInTaskbarToolStripMenuItem.Click
-        c += 1
-        Select Case c
+        taskbarToggle += 1
+        Select Case taskbarToggle
             Case Is = 1
                 ShowInTaskbarToolStripMenuItem.Checked = False
                 Me.ShowInTaskbar = False
             Case Is = 2
                 ShowInTaskbarToolStripMenuItem.Checked = True
                 Me.ShowInTaskbar = True
-                c = 0
+                taskbarToggle = 0
         End Select
     End Sub
 
@@ -497,18 +499,18 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' d alternates 1 and 2 so the stop image swaps every 250 ms while hovered.
+    ''' stopAnimStep alternates 1 and 2 so the stop image swaps every 250 ms while hovered.
     ''' </summary>
-    Dim d As Integer
+    Dim stopAnimStep As Integer
     Private Sub aniButSTOP_Tick(sender As Object, e As EventArgs) Handles aniButSTOP.Tick
-        d += 1
-        Select Case d
+        stopAnimStep += 1
+        Select Case stopAnimStep
             Case Is = 1
                 PictureBox1.BackgroundImage = q1.BackgroundImage
             Case Is = 2
 
                 PictureBox1.BackgroundImage = q3.BackgroundImage
-                d = 0
+                stopAnimStep = 0
         End Select
 
     End Sub

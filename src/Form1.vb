@@ -3,9 +3,9 @@ Imports System.Management
 Imports System.ComponentModel
 Public Class Form1
 
-    Public u As Integer
+    Public forceToggle As Integer
     Public top_Bol As Boolean = True
-    Public aStr As String
+    Public forceTarget As String
     Public str_Status As String = "状态: OK!"
     Public vCPU_cur As Integer = 0
 
@@ -65,16 +65,16 @@ Public Class Form1
         ' so an empty selection does nothing.
         If Not ListBox1.SelectedItem = "" Then
 
-            aStr = ListBox1.SelectedItem
+            forceTarget = ListBox1.SelectedItem
             Dim tProcessName As System.Diagnostics.Process = Nothing
             For Each tProcessName In System.Diagnostics.Process.GetProcesses
                 Try
-                    If tProcessName.ProcessName = aStr Then
+                    If tProcessName.ProcessName = forceTarget Then
                         Try
                             tProcessName.Kill()
-                            StatusOKToolStripMenuItem.Text = aStr & " - 停止!"
+                            StatusOKToolStripMenuItem.Text = forceTarget & " - 停止!"
                         Catch ex As Exception
-                            StatusOKToolStripMenuItem.Text = aStr & " - 无权限."
+                            StatusOKToolStripMenuItem.Text = forceTarget & " - 无权限."
                         End Try
                     End If
                 Catch ex As Exception
@@ -90,11 +90,11 @@ Public Class Form1
 
     Private forceBlinkStep As Integer
     ''' <summary>
-    ''' Retries on every tick until a kill on aStr succeeds or fails, or the name is gone.
+    ''' Retries on every tick until a kill on forceTarget succeeds or fails, or the name is gone.
     ''' Timer1.Interval comes from the speed menu (10, 100 or 1000 ms).
     ''' </summary>
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick '强制计时器
-        If aStr = "" Then
+        If forceTarget = "" Then
             Timer1.Enabled = False
         Else
             StatusOKToolStripMenuItem.Text = "强制: 主动!"
@@ -112,7 +112,7 @@ Public Class Form1
             Dim Process_P_input As System.Diagnostics.Process = Nothing
             For Each Process_P_input In System.Diagnostics.Process.GetProcesses
                 Try
-                    If Process_P_input.ProcessName = aStr Then
+                    If Process_P_input.ProcessName = forceTarget Then
                         Try
                             Process_P_input.Kill()
                             Process_P_input.Dispose()
@@ -123,14 +123,14 @@ Public Class Form1
                             Timer1.Enabled = False
                             Button4.Text = "强制关闭!"
                             Button4.BackColor = Color.LightGray
-                            u = 0
+                            forceToggle = 0
                         Catch ex As Exception
                             StatusOKToolStripMenuItem.Text = "强制: 结束 (无权限)"
                             StatusOKToolStripMenuItem.BackColor = Color.Red
                             Timer1.Enabled = False
                             Button4.Text = "强制关闭!"
                             Button4.BackColor = Color.LightGray
-                            u = 0
+                            forceToggle = 0
                         End Try
                     End If
                 Catch ex As Exception
@@ -139,13 +139,13 @@ Public Class Form1
 
             ' ListBox2 is the snapshot Timer2 keeps, so this check lags the real process list by
             ' up to one Timer2 interval.
-            If ListBox2.Items.Contains(aStr) = False Then '找不到(最后一步)
+            If ListBox2.Items.Contains(forceTarget) = False Then '找不到(最后一步)
                 Timer1.Enabled = False
                 update_Process_List1()
                 Button4.BackColor = Color.LightGray
                 Button4.Text = "强制关闭!"
-                u = 0
-                StatusOKToolStripMenuItem.Text = "停止 " & aStr
+                forceToggle = 0
+                StatusOKToolStripMenuItem.Text = "停止 " & forceTarget
             End If
         End If
     End Sub
@@ -160,27 +160,27 @@ Public Class Form1
         Next
     End Sub
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click 'BUTTON: 强制结束 所选项目 连续
-        ' u counts clicks. A value of 1 starts the retry timer, and 2 stops it and returns u to 0.
-        ' Timer1 also resets u when it finishes, so the next click starts again.
-        u += 1
-        Select Case u
+        ' forceToggle counts clicks. A value of 1 starts the retry timer, and 2 stops it and returns
+        ' forceToggle to 0. Timer1 also resets it when it finishes, so the next click starts again.
+        forceToggle += 1
+        Select Case forceToggle
             Case 1
                 If ListBox1.SelectedItem = "" Then
-                    u = 0
+                    forceToggle = 0
                     Button4.Text = "强制关闭!"
                     Button4.BackColor = Color.LightGray
                     Timer1.Enabled = False
                     Exit Sub
                 Else
                     Button4.Text = "强制 (正在运行)"
-                    aStr = ListBox1.SelectedItem
+                    forceTarget = ListBox1.SelectedItem
                     Timer1.Enabled = True
                 End If
             Case 2
                 Button4.Text = "强制关闭!"
                 Button4.BackColor = Color.LightGray
                 Timer1.Enabled = False
-                u = 0
+                forceToggle = 0
         End Select
     End Sub
 
