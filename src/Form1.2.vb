@@ -266,11 +266,11 @@ Public Class Form1
         ' Matching is by name against the whole list. A process gets one kill attempt per list
         ' entry, and failures are ignored, so it is tried again on the next tick.
         ' A process that has ended meanwhile is passed over.
-        For Each i As Process In Process.GetProcesses()
-            For Each p In ListBox4.Items
+        For Each p As Process In Process.GetProcesses()
+            For Each item In ListBox4.Items
                 Try
-                    If ListBox4.Items.Contains(i.ProcessName) = True Then ' Keep Closed!
-                        i.Kill()
+                    If ListBox4.Items.Contains(p.ProcessName) = True Then ' Keep Closed!
+                        p.Kill()
                     End If
                 Catch ex As Exception
 
@@ -521,28 +521,28 @@ Public Class Form1
     ''' </summary>
     Public Function getInfo(ByVal win32_class As String, ByVal keyword As String)
         Dim Sb As StringBuilder = New StringBuilder(String.Empty)
-        Dim strReturn As Integer = 0
+        Dim result As Integer = 0
         Try
             Dim oWMI As ManagementClass = New ManagementClass(win32_class)
-            Dim oMObjecct As ManagementObjectCollection = oWMI.GetInstances
+            Dim oMObjects As ManagementObjectCollection = oWMI.GetInstances
             Dim oWproperties As PropertyDataCollection = oWMI.Properties
-            For Each objectMO As ManagementObject In oMObjecct
+            For Each objectMO As ManagementObject In oMObjects
 
                 For Each moProperty As PropertyData In oWproperties
                     If moProperty.Name = keyword Then
-                        strReturn = CInt(objectMO.Properties.Item(moProperty.Name).Value)
+                        result = CInt(objectMO.Properties.Item(moProperty.Name).Value)
                     End If
                 Next
                 objectMO.Dispose()
 
             Next
-            oMObjecct.Dispose()
+            oMObjects.Dispose()
             oWMI.Dispose()
 
         Catch
 
         End Try
-        Return strReturn
+        Return result
     End Function
 
     Sub trace_CPU_Load()

@@ -12,15 +12,15 @@ Public Class Form1
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If Not TextBox1.Text = "" Then
             Dim found As Boolean = False
-            Dim tProcessName As System.Diagnostics.Process = Nothing
-            For Each tProcessName In System.Diagnostics.Process.GetProcesses
+            Dim tProcess As System.Diagnostics.Process = Nothing
+            For Each tProcess In System.Diagnostics.Process.GetProcesses
                 ' ProcessName has no .exe extension, and matching is exact and case-sensitive.
                 ' Every process with that name is ended.
                 Try
-                    If tProcessName.ProcessName = TextBox1.Text Then
+                    If tProcess.ProcessName = TextBox1.Text Then
                         found = True
                         Try
-                            tProcessName.Kill()
+                            tProcess.Kill()
                             StatusOKToolStripMenuItem.Text = TextBox1.Text & " - 停止!"
                         Catch ex As Exception
                             StatusOKToolStripMenuItem.Text = TextBox1.Text & " - 无权限."
@@ -28,7 +28,7 @@ Public Class Form1
                     End If
                 Catch ex As Exception
                 End Try
-            Next tProcessName
+            Next tProcess
             If found = False Then
                 StatusOKToolStripMenuItem.Text = TextBox1.Text & " - 未找到."
             End If
@@ -38,16 +38,16 @@ Public Class Form1
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' ListBox1 is the baseline Timer2 compares against. If it were left empty, every running
         ' process would be logged as a start.
-        For Each items In System.Diagnostics.Process.GetProcesses
+        For Each tProcess In System.Diagnostics.Process.GetProcesses
             Try
-                ListBox1.Items.Add(items.ProcessName)
+                ListBox1.Items.Add(tProcess.ProcessName)
                 TabPage1.Text = "正在运行: (" & ListBox1.Items.Count & ")"
             Catch ex As Exception
             End Try
         Next
-        For Each items2 In System.Diagnostics.Process.GetProcesses
+        For Each tProcess In System.Diagnostics.Process.GetProcesses
             Try
-                ListBox2.Items.Add(items2.ProcessName)
+                ListBox2.Items.Add(tProcess.ProcessName)
             Catch ex As Exception
             End Try
         Next
@@ -66,12 +66,12 @@ Public Class Form1
         If Not ListBox1.SelectedItem = "" Then
 
             forceTarget = ListBox1.SelectedItem
-            Dim tProcessName As System.Diagnostics.Process = Nothing
-            For Each tProcessName In System.Diagnostics.Process.GetProcesses
+            Dim tProcess As System.Diagnostics.Process = Nothing
+            For Each tProcess In System.Diagnostics.Process.GetProcesses
                 Try
-                    If tProcessName.ProcessName = forceTarget Then
+                    If tProcess.ProcessName = forceTarget Then
                         Try
-                            tProcessName.Kill()
+                            tProcess.Kill()
                             StatusOKToolStripMenuItem.Text = forceTarget & " - 停止!"
                         Catch ex As Exception
                             StatusOKToolStripMenuItem.Text = forceTarget & " - 无权限."
@@ -79,7 +79,7 @@ Public Class Form1
                     End If
                 Catch ex As Exception
                 End Try
-            Next tProcessName
+            Next tProcess
             update_Process_List1()
         End If
     End Sub
@@ -109,13 +109,13 @@ Public Class Form1
                     forceBlinkStep = 0
             End Select
             '终止循环:
-            Dim Process_P_input As System.Diagnostics.Process = Nothing
-            For Each Process_P_input In System.Diagnostics.Process.GetProcesses
+            Dim tProcess As System.Diagnostics.Process = Nothing
+            For Each tProcess In System.Diagnostics.Process.GetProcesses
                 Try
-                    If Process_P_input.ProcessName = forceTarget Then
+                    If tProcess.ProcessName = forceTarget Then
                         Try
-                            Process_P_input.Kill()
-                            Process_P_input.Dispose()
+                            tProcess.Kill()
+                            tProcess.Dispose()
                             StatusOKToolStripMenuItem.Text = "强制: 完成!"
                             StatusOKToolStripMenuItem.BackColor = Color.PaleGreen
                             ' Disabling the timer does not end this loop, so other processes with the
@@ -135,7 +135,7 @@ Public Class Form1
                     End If
                 Catch ex As Exception
                 End Try
-            Next Process_P_input
+            Next tProcess
 
             ' ListBox2 is the snapshot Timer2 keeps, so this check lags the real process list by
             ' up to one Timer2 interval.
@@ -151,9 +151,9 @@ Public Class Form1
     End Sub
     Sub update_Process_List1() '更新
         ListBox1.Items.Clear()
-        For Each process3 In System.Diagnostics.Process.GetProcesses
+        For Each tProcess In System.Diagnostics.Process.GetProcesses
             Try
-                ListBox1.Items.Add(process3.ProcessName)
+                ListBox1.Items.Add(tProcess.ProcessName)
                 TabPage1.Text = "正在运行: (" & ListBox1.Items.Count & ")"
             Catch ex As Exception
             End Try
@@ -228,12 +228,12 @@ Public Class Form1
         If listChanged Or ListBox2.Items.Count <> ListBox1.Items.Count Then '1数组的长度和2数组的长度是否相等
             ' Clear drops the selection, so it is saved by value here and put back after the
             ' rebuild.
-            Dim todo_stringSave_Process_select As String = ListBox1.SelectedItem '储存选择
+            Dim listSel As String = ListBox1.SelectedItem '储存选择
             ListBox1.Items.Clear()
             ListBox1.Items.AddRange(ListBox2.Items) '更新
             TabPage1.Text = "正在运行: (" & ListBox1.Items.Count & ")"
             Try
-                ListBox1.SelectedItem = todo_stringSave_Process_select '恢复选择
+                ListBox1.SelectedItem = listSel '恢复选择
             Catch ex As Exception
             End Try
         End If
@@ -398,10 +398,10 @@ Public Class Form1
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        Dim todo_stringSave_Process_select As String = ListBox1.SelectedItem
+        Dim listSel As String = ListBox1.SelectedItem
         update_Process_List1()
         Try
-            ListBox1.SelectedItem = todo_stringSave_Process_select
+            ListBox1.SelectedItem = listSel
         Catch ex As Exception
         End Try
     End Sub
@@ -468,7 +468,7 @@ Public Class Form1
     ''' last one's value wins. Any error leaves the result at 0.
     ''' </summary>
     Function getInfo(win32_class As String, keyword As String)
-        Dim out_Str As Integer = 0
+        Dim result As Integer = 0
         Try
             Dim mgmtC As New Management.ManagementClass(win32_class)
             Dim mgmtMC As Management.ManagementObjectCollection = mgmtC.GetInstances()
@@ -476,7 +476,7 @@ Public Class Form1
             For Each mgmtMO As Management.ManagementObject In mgmtMC
                 For Each mgmtPD As Management.PropertyData In mgmtPDC
                     If mgmtPD.Name = keyword Then
-                        out_Str = mgmtMO.Properties(mgmtPD.Name).Value
+                        result = mgmtMO.Properties(mgmtPD.Name).Value
                     End If
                 Next
                 mgmtMO.Dispose()
@@ -485,7 +485,7 @@ Public Class Form1
             mgmtC.Dispose()
         Catch
         End Try
-        Return out_Str
+        Return result
     End Function
 
     Sub trace_CPU_Load()
