@@ -1,5 +1,4 @@
 Imports System.Management ' Needed for CPU info
-Imports System.Text ' Needed for CPU info
 
 Public Class Form1
 
@@ -15,13 +14,12 @@ Public Class Form1
     Public vCPU_cur As Integer = 0
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ' Parsed as (Text = "") = False, so this means the box is not empty.
-        If TextBox1.Text = "" = False Then 'If there is IS something to end
+        If TextBox1.Text <> "" Then 'If there IS something to end
             Dim found As Boolean = False
             ' ProcessName has no ".exe", so the typed name must not include it.
             For Each p As Process In Process.GetProcesses() ' Kill Process with name
                 Try
-                    If p.ProcessName = TextBox1.Text = True Then ' Process is name is what you type
+                    If p.ProcessName = TextBox1.Text Then ' Process name is what you typed
                         found = True
                         Try
                             p.Kill()
@@ -69,7 +67,7 @@ Public Class Form1
 
     Sub stopNow()
         ' A missing selection also compares equal to "" here.
-        If ListBox1.SelectedItem = "" = False Then 'Kill the selected item
+        If ListBox1.SelectedItem <> "" Then 'Kill the selected item
             forceTarget = ListBox1.SelectedItem
             For Each p As Process In Process.GetProcesses()
                 Try
@@ -108,11 +106,11 @@ Public Class Form1
         forceBlinkStep += 1
         Select Case forceBlinkStep
 
-            Case Is = 1
+            Case 1
 
                 Button4.BackColor = Color.Gray
 
-            Case Is = 2
+            Case 2
 
                 Button4.BackColor = Color.LightGray
                 forceBlinkStep = 0
@@ -174,11 +172,11 @@ Public Class Form1
         forceToggle += 1
         Select Case forceToggle
 
-            Case Is = 1
+            Case 1
 
                 ' A missing selection compares equal to "", so the counter resets and nothing
                 ' starts.
-                If ListBox1.SelectedItem = "" = True Then
+                If ListBox1.SelectedItem = "" Then
                     forceToggle = 0
                     Button4.Text = "Close with BruteForce!"
                     Button4.BackColor = Color.LightGray
@@ -190,7 +188,7 @@ Public Class Form1
                 forceTarget = ListBox1.SelectedItem
                 Timer1.Enabled = True
 
-            Case Is = 2
+            Case 2
 
                 Button4.Text = "Close with BruteForce!"
                 Button4.BackColor = Color.LightGray
@@ -201,7 +199,6 @@ Public Class Form1
     End Sub
 
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
-        Dim time = Now()
         ListBox2.Items.Clear()
         Dim listChanged As Boolean = False
 
@@ -366,11 +363,11 @@ Public Class Form1
     Private Sub AlwaysOnTopToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlwaysOnTopToolStripMenuItem.Click
         topMostToggle += 1
         Select Case topMostToggle
-            Case Is = 1
+            Case 1
                 AlwaysOnTopToolStripMenuItem.Checked = False
                 top_Bol = False
                 Me.TopMost = False
-            Case Is = 2
+            Case 2
                 AlwaysOnTopToolStripMenuItem.Checked = True
                 top_Bol = True
                 Me.TopMost = True
@@ -387,10 +384,10 @@ Public Class Form1
     Private Sub ShowInTaskbarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ShowInTaskbarToolStripMenuItem.Click
         taskbarToggle += 1
         Select Case taskbarToggle
-            Case Is = 1
+            Case 1
                 ShowInTaskbarToolStripMenuItem.Checked = False
                 Me.ShowInTaskbar = False
-            Case Is = 2
+            Case 2
                 ShowInTaskbarToolStripMenuItem.Checked = True
                 Me.ShowInTaskbar = True
                 taskbarToggle = 0
@@ -424,7 +421,7 @@ Public Class Form1
 #End Region
 
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
-        If TextBox1.Text = "" = False Then
+        If TextBox1.Text <> "" Then
             ListBox4.Items.Add(TextBox1.Text)
             TabPage4.Text = "Keep closed: (" & ListBox4.Items.Count & ")"
         End If
@@ -505,9 +502,9 @@ Public Class Form1
     Private Sub aniButSTOP_Tick(sender As Object, e As EventArgs) Handles aniButSTOP.Tick
         stopAnimStep += 1
         Select Case stopAnimStep
-            Case Is = 1
+            Case 1
                 PictureBox1.BackgroundImage = q1.BackgroundImage
-            Case Is = 2
+            Case 2
 
                 PictureBox1.BackgroundImage = q3.BackgroundImage
                 stopAnimStep = 0
@@ -520,7 +517,6 @@ Public Class Form1
     ''' returns 0.
     ''' </summary>
     Public Function getInfo(ByVal win32_class As String, ByVal keyword As String)
-        Dim Sb As StringBuilder = New StringBuilder(String.Empty)
         Dim result As Integer = 0
         Try
             Dim oWMI As ManagementClass = New ManagementClass(win32_class)
@@ -530,7 +526,7 @@ Public Class Form1
 
                 For Each moProperty As PropertyData In oWproperties
                     If moProperty.Name = keyword Then
-                        result = CInt(objectMO.Properties.Item(moProperty.Name).Value)
+                        result = objectMO.Properties.Item(moProperty.Name).Value
                     End If
                 Next
                 objectMO.Dispose()
@@ -561,7 +557,7 @@ Public Class Form1
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         ' The loop runs until cancelled.
         Do Until BackgroundWorker1.CancellationPending
-            vCPU_cur = CInt(getInfo("Win32_Processor", "LoadPercentage"))
+            vCPU_cur = getInfo("Win32_Processor", "LoadPercentage")
             Label5.Invoke(Sub() Label5.Width = vCPU_cur / 2)
             trace_CPU_Load()
         Loop
@@ -571,7 +567,7 @@ Public Class Form1
 #End Region
 
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
-        If TextBox1.Text = "" = False Then
+        If TextBox1.Text <> "" Then
             Try
                 ' The name is logged only if Start does not throw.
                 Process.Start(TextBox1.Text)
