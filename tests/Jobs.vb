@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Text.RegularExpressions
 
-''' <summary>The jobs of shared/JOBS.md, in its order, each through the real Form1.</summary>
+''' <summary>What a user does with the program, each through the real Form1.</summary>
 Public Class Jobs
     Inherits FormTest
 
