@@ -24,7 +24,7 @@ Public Class Jobs
         Assert.Equal(name, form.ListBox1.SelectedItem)
     End Sub
 
-    ' 1. Start
+    ' Start
     <Fact>
     Sub Start_lists_the_running_processes_and_their_count()
         Dim name = OwnName("s")
@@ -34,7 +34,7 @@ Public Class Jobs
         Assert.Equal(Texts.Running & form.ListBox1.Items.Count & ")", form.TabPage1.Text)
     End Sub
 
-    ' 2. End by name
+    ' End by name
     <Fact>
     Sub End_by_name_ends_all_its_processes_or_says_not_found()
         Dim name = OwnName("e")
@@ -50,7 +50,7 @@ Public Class Jobs
         Assert.Equal(OwnName("n") & Texts.NotFound, form.StatusOKToolStripMenuItem.Text)
     End Sub
 
-    ' 3. Start by name
+    ' Start by name
     <Fact>
     Sub Start_by_name_starts_and_logs_the_program_and_ignores_one_that_cannot_start()
         Dim marker = Path.Combine(folder, "started")
@@ -67,7 +67,7 @@ Public Class Jobs
         Assert.Equal(count, form.ListBox3.Items.Count)
     End Sub
 
-    ' 4. Keep closed by name; 5. Keep closed
+    ' Keep closed by name; Keep closed
     <Fact>
     Sub Keep_closed_by_name_ends_the_name_whenever_it_starts_again()
         Dim name = OwnName("k")
@@ -81,7 +81,7 @@ Public Class Jobs
         Next
     End Sub
 
-    ' 6. Force End the selected name, by the button and by the stop picture
+    ' Force End the selected name, by the button and by the stop picture
     <Fact>
     Sub Force_end_ends_the_selected_name_and_refreshes_the_list()
         Dim name = OwnName("f")
@@ -99,7 +99,7 @@ Public Class Jobs
         Assert.DoesNotContain(name, form.ListBox1.Items.Cast(Of String))
     End Sub
 
-    ' 7. Close with BruteForce
+    ' Close with BruteForce
     <Fact>
     Sub BruteForce_ends_the_selected_name_then_resets_the_button()
         Dim name = OwnName("b")
@@ -139,7 +139,7 @@ Public Class Jobs
         Assert.True(form.Timer1.Enabled)
     End Sub
 
-    ' 8. Add the selected name to Keep Closed
+    ' Add the selected name to Keep Closed
     <Fact>
     Sub Add_selected_adds_the_selected_name_and_nothing_without_a_selection()
         form.ListBox1.SelectedIndex = -1
@@ -154,7 +154,7 @@ Public Class Jobs
         Assert.Equal(Texts.KeepClosed & "1)", form.TabPage4.Text)
     End Sub
 
-    ' 9. Keep Closed list: remove the selected entry, clear it
+    ' Keep Closed list: remove the selected entry, clear it
     <Fact>
     Sub Keep_closed_list_removes_the_selected_entry_and_clears()
         For Each name In {OwnName("1"), OwnName("2"), OwnName("3")}
@@ -171,7 +171,7 @@ Public Class Jobs
         Assert.Equal(Texts.KeepClosed & "0)", form.TabPage4.Text)
     End Sub
 
-    ' 10. Update list
+    ' Update list
     <Fact>
     Sub Update_list_rebuilds_the_list_and_keeps_the_selection()
         Dim kept = form.ListBox1.Items(0)
@@ -183,7 +183,7 @@ Public Class Jobs
         Assert.Equal(kept, form.ListBox1.SelectedItem)
     End Sub
 
-    ' 11. Watch processes
+    ' Watch processes
     <Fact>
     Sub Timer2_logs_what_starts_and_stops_and_the_CLR_buttons_clear_the_logs()
         Dim name = OwnName("w")
@@ -235,7 +235,7 @@ Public Class Jobs
         lateRun.Kill()
     End Sub
 
-    ' 12. Settings > BruteForce Speed; 13. Settings > Refresh Rate
+    ' Settings > BruteForce Speed; Settings > Refresh Rate
     <Fact>
     Sub Speed_menus_set_their_timer_with_one_item_checked()
         Dim groups = {
@@ -250,7 +250,7 @@ Public Class Jobs
         Next
     End Sub
 
-    ' 14. Settings > Always on top
+    ' Settings > Always on top
     <Fact>
     Sub Always_on_top_toggles_and_while_on_brings_a_minimised_window_back()
         form.AlwaysOnTopToolStripMenuItem.PerformClick()
@@ -262,7 +262,7 @@ Public Class Jobs
         Assert.Equal(FormWindowState.Normal, form.WindowState)
     End Sub
 
-    ' 15. Settings > Show in Taskbar
+    ' Settings > Show in Taskbar
     <Fact>
     Sub Show_in_taskbar_toggles()
         form.ShowInTaskbarToolStripMenuItem.PerformClick()
@@ -273,7 +273,7 @@ Public Class Jobs
         Assert.False(form.IsDisposed)
     End Sub
 
-    ' 16. About > the website item and Donate
+    ' About > the website item and Donate
     <Fact>
     Sub About_items_hand_their_URL_to_explorer()
         Dim asked = Path.Combine(folder, "asked")
@@ -291,7 +291,7 @@ Public Class Jobs
         End Try
     End Sub
 
-    ' 17. Menu > Exit
+    ' Menu > Exit
     <Fact>
     Sub Exit_ends_the_program()
         Dim testProgram = New Uri(GetType(Jobs).Assembly.CodeBase).LocalPath ' not the runner's shadow copy
@@ -302,7 +302,7 @@ Public Class Jobs
         Assert.Equal(0, child.ExitCode)
     End Sub
 
-    ' 18. CPU load
+    ' CPU load
     <Fact>
     Sub CPU_load_bar_shows_half_the_load()
         Dim spinUntil = DateTime.Now.AddSeconds(4)
@@ -323,7 +323,7 @@ Public Class Jobs
         End Try
     End Sub
 
-    ' 19. Stop picture
+    ' Stop picture
     <Fact>
     Sub Stop_picture_alternates_q1_and_q3_on_hover_and_shows_q2_on_leave()
         Raise(form.PictureBox1, "OnMouseEnter")
@@ -335,7 +335,7 @@ Public Class Jobs
         Assert.False(form.aniButSTOP.Enabled)
     End Sub
 
-    ' 20. Status
+    ' Status
     <Fact>
     Sub Status_goes_back_to_OK_in_green()
         form.TextBox1.Text = OwnName("n")
